@@ -4,29 +4,27 @@ Public Class NorthwindDataSoapClientTests
     Private client As NorthwindDataSoapClient
     
     Public Sub New(ByVal fixture As StandInFixture)
-        client = New NorthwindDataSoapClient(New BasicHttpBinding(), New EndpointAddress(fixture.Address & "NorthwindData.asmx"))
+        client = New NorthwindDataSoapClient("NorthwindDataSoap", fixture.Address & "NorthwindData.asmx")
     End Sub
     
-    ' Each of these starts one Async call and gives the args of its Completed event.
-    Private Function GetCustomer(ByVal id As String) As Task(Of GetCustomerCompletedEventArgs)
-        Dim done As New TaskCompletionSource(Of GetCustomerCompletedEventArgs)()
-        AddHandler client.GetCustomerCompleted, Sub(sender, e) done.TrySetResult(e)
-        client.GetCustomerAsync(id)
+    ' Starts one Async call and gives the args of the Completed event that it raises.
+    Private Shared Function Completion(Of T)(ByVal subscribe As Action(Of EventHandler(Of T)), ByVal start As Action) As Task(Of T)
+        Dim done As New TaskCompletionSource(Of T)()
+        subscribe(Sub(sender, e) done.TrySetResult(e))
+        start()
         Return done.Task
+    End Function
+    
+    Private Function GetCustomer(ByVal id As String) As Task(Of GetCustomerCompletedEventArgs)
+        Return Completion(Of GetCustomerCompletedEventArgs)((Sub(handler) AddHandler client.GetCustomerCompleted, handler), Sub() client.GetCustomerAsync(id))
     End Function
     
     Private Function GetCustomers() As Task(Of GetCustomersCompletedEventArgs)
-        Dim done As New TaskCompletionSource(Of GetCustomersCompletedEventArgs)()
-        AddHandler client.GetCustomersCompleted, Sub(sender, e) done.TrySetResult(e)
-        client.GetCustomersAsync()
-        Return done.Task
+        Return Completion(Of GetCustomersCompletedEventArgs)((Sub(handler) AddHandler client.GetCustomersCompleted, handler), Sub() client.GetCustomersAsync())
     End Function
     
     Private Function UpdateCustomer(ByVal cust As Customer) As Task(Of UpdateCustomerCompletedEventArgs)
-        Dim done As New TaskCompletionSource(Of UpdateCustomerCompletedEventArgs)()
-        AddHandler client.UpdateCustomerCompleted, Sub(sender, e) done.TrySetResult(e)
-        client.UpdateCustomerAsync(cust)
-        Return done.Task
+        Return Completion(Of UpdateCustomerCompletedEventArgs)((Sub(handler) AddHandler client.UpdateCustomerCompleted, handler), Sub() client.UpdateCustomerAsync(cust))
     End Function
     
     <Fact>
@@ -57,21 +55,17 @@ Public Class NorthwindDataSoapClientTests
     
     <Fact>
     Public Async Function OpenAsyncAndCloseAsyncCompleteWithoutError() As Task
-        Dim opened As New TaskCompletionSource(Of System.ComponentModel.AsyncCompletedEventArgs)()
-        AddHandler client.OpenCompleted, Sub(sender, e) opened.TrySetResult(e)
-        client.OpenAsync()
-        Assert.Null((Await opened.Task).Error)
+        Dim opened = Await Completion(Of System.ComponentModel.AsyncCompletedEventArgs)((Sub(handler) AddHandler client.OpenCompleted, handler), Sub() client.OpenAsync())
+        Assert.Null(opened.Error)
         Assert.Equal(CommunicationState.Opened, client.State)
-        Dim closed As New TaskCompletionSource(Of System.ComponentModel.AsyncCompletedEventArgs)()
-        AddHandler client.CloseCompleted, Sub(sender, e) closed.TrySetResult(e)
-        client.CloseAsync()
-        Assert.Null((Await closed.Task).Error)
+        Dim closed = Await Completion(Of System.ComponentModel.AsyncCompletedEventArgs)((Sub(handler) AddHandler client.CloseCompleted, handler), Sub() client.CloseAsync())
+        Assert.Null(closed.Error)
         Assert.Equal(CommunicationState.Closed, client.State)
     End Function
     
     <Fact>
     Public Async Function ErrorSurfacesInEAndResultThrows() As Task
-        client = New NorthwindDataSoapClient(New BasicHttpBinding(), New EndpointAddress(StandInFixture.FreeAddress() & "NorthwindData.asmx"))
+        client = New NorthwindDataSoapClient("NorthwindDataSoap", StandInFixture.FreeAddress() & "NorthwindData.asmx")
         Dim e = Await GetCustomers()
         Assert.IsAssignableFrom(Of CommunicationException)(e.Error)
         Assert.Throws(Of System.Reflection.TargetInvocationException)(Function() e.Result)
