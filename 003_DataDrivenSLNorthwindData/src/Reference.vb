@@ -109,23 +109,20 @@ Public Class NorthwindDataSoapClient
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Private Function EndGetCustomer(ByVal result As System.IAsyncResult) As DataDrivenSL.NorthwindData.Customer
-        Dim retVal As DataDrivenSL.NorthwindData.GetCustomerResponse = CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndGetCustomer(result)
         ' This unwraps the body of the response message so callers get the Customer itself.
-        Return retVal.Body.GetCustomerResult
+        Return CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndGetCustomer(result).Body.GetCustomerResult
     End Function
     
     Private Function OnBeginGetCustomer(ByVal inValues() As Object, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
         ' Index 0 must match the single element GetCustomerAsync packs into the array. A
         ' Nothing id passes through unchanged to the request body.
-        Dim CustomerId As String = CType(inValues(0),String)
-        Return Me.BeginGetCustomer(CustomerId, callback, asyncState)
+        Return Me.BeginGetCustomer(CType(inValues(0),String), callback, asyncState)
     End Function
     
     Private Function OnEndGetCustomer(ByVal result As System.IAsyncResult) As Object()
-        Dim retVal As DataDrivenSL.NorthwindData.Customer = Me.EndGetCustomer(result)
         ' The result is wrapped in a one-element array because the event args receive it
         ' through e.Results. Adding outputs here means changing what the args class reads.
-        Return New Object() {retVal}
+        Return New Object() {Me.EndGetCustomer(result)}
     End Function
     
     Private Sub OnGetCustomerCompleted(ByVal state As Object)
@@ -190,10 +187,9 @@ Public Class NorthwindDataSoapClient
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Private Function EndGetCustomers(ByVal result As System.IAsyncResult) As System.Collections.ObjectModel.ObservableCollection(Of DataDrivenSL.NorthwindData.Customer)
-        Dim retVal As DataDrivenSL.NorthwindData.GetCustomersResponse = CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndGetCustomers(result)
         ' The collection is returned as received in the response body. Handlers see an empty
         ' or Nothing list exactly as the service sends it.
-        Return retVal.Body.GetCustomersResult
+        Return CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndGetCustomers(result).Body.GetCustomersResult
     End Function
     
     Private Function OnBeginGetCustomers(ByVal inValues() As Object, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
@@ -201,8 +197,7 @@ Public Class NorthwindDataSoapClient
     End Function
     
     Private Function OnEndGetCustomers(ByVal result As System.IAsyncResult) As Object()
-        Dim retVal As System.Collections.ObjectModel.ObservableCollection(Of DataDrivenSL.NorthwindData.Customer) = Me.EndGetCustomers(result)
-        Return New Object() {retVal}
+        Return New Object() {Me.EndGetCustomers(result)}
     End Function
     
     Private Sub OnGetCustomersCompleted(ByVal state As Object)
@@ -253,20 +248,17 @@ Public Class NorthwindDataSoapClient
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Private Function EndUpdateCustomer(ByVal result As System.IAsyncResult) As Boolean
-        Dim retVal As DataDrivenSL.NorthwindData.UpdateCustomerResponse = CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndUpdateCustomer(result)
-        Return retVal.Body.UpdateCustomerResult
+        Return CType(Me,DataDrivenSL.NorthwindData.NorthwindDataSoap).EndUpdateCustomer(result).Body.UpdateCustomerResult
     End Function
     
     Private Function OnBeginUpdateCustomer(ByVal inValues() As Object, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
         ' Index 0 is the customer packed by UpdateCustomerAsync. Reordering either side breaks
         ' the cast.
-        Dim Cust As DataDrivenSL.NorthwindData.Customer = CType(inValues(0),DataDrivenSL.NorthwindData.Customer)
-        Return Me.BeginUpdateCustomer(Cust, callback, asyncState)
+        Return Me.BeginUpdateCustomer(CType(inValues(0),DataDrivenSL.NorthwindData.Customer), callback, asyncState)
     End Function
     
     Private Function OnEndUpdateCustomer(ByVal result As System.IAsyncResult) As Object()
-        Dim retVal As Boolean = Me.EndUpdateCustomer(result)
-        Return New Object() {retVal}
+        Return New Object() {Me.EndUpdateCustomer(result)}
     End Function
     
     Private Sub OnUpdateCustomerCompleted(ByVal state As Object)
@@ -397,8 +389,7 @@ Public Class NorthwindDataSoapClient
             ' The operation name string is how ChannelBase picks the operation. It must equal
             ' the contract name, which is the Begin method name without its prefix, or the
             ' call fails at run time.
-            Dim _result As System.IAsyncResult = MyBase.BeginInvoke("GetCustomer", _args, callback, asyncState)
-            Return _result
+            Return MyBase.BeginInvoke("GetCustomer", _args, callback, asyncState)
         End Function
         
         Public Function EndGetCustomer(ByVal result As System.IAsyncResult) As DataDrivenSL.NorthwindData.GetCustomerResponse Implements DataDrivenSL.NorthwindData.NorthwindDataSoap.EndGetCustomer
@@ -406,34 +397,29 @@ Public Class NorthwindDataSoapClient
             ' parameters to fill.
             Dim _args(-1) As Object
             ' The cast fails if the reply is not a GetCustomerResponse.
-            Dim _result As DataDrivenSL.NorthwindData.GetCustomerResponse = CType(MyBase.EndInvoke("GetCustomer", _args, result),DataDrivenSL.NorthwindData.GetCustomerResponse)
-            Return _result
+            Return CType(MyBase.EndInvoke("GetCustomer", _args, result),DataDrivenSL.NorthwindData.GetCustomerResponse)
         End Function
         
         Public Function BeginGetCustomers(ByVal request As DataDrivenSL.NorthwindData.GetCustomersRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements DataDrivenSL.NorthwindData.NorthwindDataSoap.BeginGetCustomers
             Dim _args(0) As Object
             _args(0) = request
-            Dim _result As System.IAsyncResult = MyBase.BeginInvoke("GetCustomers", _args, callback, asyncState)
-            Return _result
+            Return MyBase.BeginInvoke("GetCustomers", _args, callback, asyncState)
         End Function
         
         Public Function EndGetCustomers(ByVal result As System.IAsyncResult) As DataDrivenSL.NorthwindData.GetCustomersResponse Implements DataDrivenSL.NorthwindData.NorthwindDataSoap.EndGetCustomers
             Dim _args(-1) As Object
-            Dim _result As DataDrivenSL.NorthwindData.GetCustomersResponse = CType(MyBase.EndInvoke("GetCustomers", _args, result),DataDrivenSL.NorthwindData.GetCustomersResponse)
-            Return _result
+            Return CType(MyBase.EndInvoke("GetCustomers", _args, result),DataDrivenSL.NorthwindData.GetCustomersResponse)
         End Function
         
         Public Function BeginUpdateCustomer(ByVal request As DataDrivenSL.NorthwindData.UpdateCustomerRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements DataDrivenSL.NorthwindData.NorthwindDataSoap.BeginUpdateCustomer
             Dim _args(0) As Object
             _args(0) = request
-            Dim _result As System.IAsyncResult = MyBase.BeginInvoke("UpdateCustomer", _args, callback, asyncState)
-            Return _result
+            Return MyBase.BeginInvoke("UpdateCustomer", _args, callback, asyncState)
         End Function
         
         Public Function EndUpdateCustomer(ByVal result As System.IAsyncResult) As DataDrivenSL.NorthwindData.UpdateCustomerResponse Implements DataDrivenSL.NorthwindData.NorthwindDataSoap.EndUpdateCustomer
             Dim _args(-1) As Object
-            Dim _result As DataDrivenSL.NorthwindData.UpdateCustomerResponse = CType(MyBase.EndInvoke("UpdateCustomer", _args, result),DataDrivenSL.NorthwindData.UpdateCustomerResponse)
-            Return _result
+            Return CType(MyBase.EndInvoke("UpdateCustomer", _args, result),DataDrivenSL.NorthwindData.UpdateCustomerResponse)
         End Function
     End Class
 End Class
