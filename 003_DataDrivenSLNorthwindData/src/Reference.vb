@@ -425,11 +425,10 @@ Public Class NorthwindDataSoapClient
 End Class
 
 ''' <summary>
-''' The two string pieces join into the contract's configuration name. A client endpoint entry
-''' must use that exact name for the config-based constructors to find it.
+''' A client endpoint entry must use this contract's configuration name exactly for the
+''' config-based constructors to find it.
 ''' </summary>
-<System.ServiceModel.ServiceContractAttribute(Namespace:="http://publisher.example/DataDrivenSL/", ConfigurationName:="NorthwindData.NorthwindDataSo"& _ 
-    "ap"),  _
+<System.ServiceModel.ServiceContractAttribute(Namespace:="http://publisher.example/DataDrivenSL/", ConfigurationName:="NorthwindData.NorthwindDataSoap"),  _
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0")>  _
 Public Interface NorthwindDataSoap
     
